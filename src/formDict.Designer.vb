@@ -30,6 +30,7 @@ Partial Class formDict
         Me.SaveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveAsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CloseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveAsExamFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripButtonExpand = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripButtonShrink = New System.Windows.Forms.ToolStripButton()
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
@@ -68,7 +69,7 @@ Partial Class formDict
         'DictToolStripMenuItem
         '
         Me.DictToolStripMenuItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.DictToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenToolStripMenuItem, Me.SaveToolStripMenuItem, Me.SaveAsToolStripMenuItem, Me.CloseToolStripMenuItem})
+        Me.DictToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenToolStripMenuItem, Me.SaveToolStripMenuItem, Me.SaveAsToolStripMenuItem, Me.SaveAsExamFileToolStripMenuItem, Me.CloseToolStripMenuItem})
         Me.DictToolStripMenuItem.Image = CType(resources.GetObject("DictToolStripMenuItem.Image"), System.Drawing.Image)
         Me.DictToolStripMenuItem.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.DictToolStripMenuItem.Name = "DictToolStripMenuItem"
@@ -92,6 +93,11 @@ Partial Class formDict
         Me.SaveAsToolStripMenuItem.Name = "SaveAsToolStripMenuItem"
         Me.SaveAsToolStripMenuItem.Size = New System.Drawing.Size(114, 22)
         Me.SaveAsToolStripMenuItem.Text = "Save As"
+        '
+        'SaveAsExamFileToolStripMenuItem
+        '
+        Me.SaveAsExamFileToolStripMenuItem.Name = "SaveAsExamFileToolStripMenuItem"
+        Me.SaveAsExamFileToolStripMenuItem.Text = "Save As Exam File"
         '
         'CloseToolStripMenuItem
         '
@@ -232,6 +238,7 @@ Partial Class formDict
     Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsExamFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnDeletePicture As System.Windows.Forms.Button
     Friend WithEvents btnInsertPicture As System.Windows.Forms.Button
     Friend WithEvents btnDeleteLine As System.Windows.Forms.Button

@@ -32,6 +32,8 @@ Public Class formDict
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         setImagesAndTexts()
+        ' Mono's grid starts without a current cell, and renewGrid needs one.
+        DataGridView1.CurrentCell = DataGridView1(0, 0)
         Me.CenterToScreen()
         Call setTextLanguage()
         dictRenewGridBool = False
@@ -39,6 +41,7 @@ Public Class formDict
     End Sub
 
     Private Sub setImagesAndTexts()
+        dictIconSize = New Size(Column1.Width, DataGridView1.RowTemplate.Height)
         SaveToolStripMenuItem.Enabled = False
         CloseToolStripMenuItem.Enabled = False
     End Sub
@@ -205,9 +208,10 @@ Public Class formDict
                 Next
                 Call addDictItemMyList(sObs.UnObfuscateString(lineWords(0)), sObs.UnObfuscateString(lineWords(1)), sObs.UnObfuscateString(lineWords(2)), lineWords(3))
             Loop
-            dictObjReader.Close() ' Close the file.
             Me.Text = "PSTUDY - " & filename
         End If
+        ' A refused exam file is closed too, so that the exam windows can open it.
+        dictObjReader.Close() ' Close the file.
         ' Reset here so the next file is checked afresh.
         examfile = False
         CloseToolStripMenuItem.Enabled = True
@@ -385,7 +389,7 @@ Public Class formDict
     ''' is not disposed here. A picture field that is not valid base64 makes
     ''' Convert.FromBase64String throw.
     ''' </summary>
-    Function textToImage(ByVal base64Code As String) As Image 'convert a text picture into an image
+    Shared Function textToImage(ByVal base64Code As String) As Image 'convert a text picture into an image
         Dim bytes As Byte() = Convert.FromBase64String(base64Code)
         Dim stream As New MemoryStream(bytes, 0, bytes.Length)
         Dim bitmapPicture As Image = Image.FromStream(stream, True)
@@ -411,7 +415,11 @@ Public Class formDict
                     ' back in to keep it.
                     Call changeItemMyList(CStr(DataGridView1.Rows(DataGridView1.CurrentCell.RowIndex).Cells(1).Value), CStr(DataGridView1.Rows(DataGridView1.CurrentCell.RowIndex).Cells(2).Value), CStr(DataGridView1.Rows(DataGridView1.CurrentCell.RowIndex).Cells(3).Value), exItem.picture, DataGridView1.CurrentCell.RowIndex) 'defaults
                 End If
+                ' Mono raises CellValueChanged even for an unchanged value, so the flag stops this
+                ' assignment from calling this handler again.
+                dictRenewGridBool = True
                 DataGridView1.Rows(dictCurrentRow).Cells(0).Value = dictCurrentRow + 1
+                dictRenewGridBool = False
             End If
         End If
     End Sub
@@ -615,6 +623,22 @@ Public Class formDict
     End Function
 
     Private Sub btnDeletePicture_Click(sender As Object, e As EventArgs) Handles btnDeletePicture.Click
+        dictCurrentRow = DataGridView1.CurrentCell.RowIndex
+        ' The grid's new-row line has no item yet.
+        If dictCurrentRow < myDictItems.Count Then
+            Dim exItem As dictItem = CType(myDictItems(dictCurrentRow), formDict.dictItem)
+            exItem.picture = ""
+            myDictItems(dictCurrentRow) = exItem
+            dictRenewGridBool = True 'prevent an event
+            DataGridView1.Rows(dictCurrentRow).Cells(4).Value = Nothing
+            dictRenewGridBool = False
+        End If
+    End Sub
+
+    Private Sub SaveAsExamFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsExamFileToolStripMenuItem.Click
+        Dim saveFileObject As New SaveFileDialog()
+        saveFileObject.Filter = "Text Files (*.txt)|*.txt"
+        If saveFileObject.ShowDialog() = DialogResult.OK Then writeExamFile(saveFileObject.FileName)
     End Sub
 
     Private Sub ToolStripButtonExpand_Click_1(sender As Object, e As EventArgs) Handles ToolStripButtonExpand.Click

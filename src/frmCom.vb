@@ -20,7 +20,7 @@ Public Class frmCom
 
         Try
 
-            FTPDownloader.Hostname = "ftp://203.0.113.10"
+            FTPDownloader.Hostname = "ftp://" & My.Settings.serverAddress
             btnOpenFolder.Enabled = False
             btnDownLoad.Enabled = False
             btnDownAndOpen.Enabled = False
@@ -62,9 +62,9 @@ Public Class frmCom
     Public Function getMacAddress()
         Dim nics() As System.Net.NetworkInformation.NetworkInterface
         nics = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces
-        ' This takes whichever adapter the system lists first and gives its address as hex digits
-        ' without separators.
-        Return nics(0).GetPhysicalAddress.ToString
+        ' This takes the first adapter that has an address (under Mono on Linux the loopback
+        ' interface comes first and has none) and gives its address as hex digits without separators.
+        Return nics.Select(Function(nic) nic.GetPhysicalAddress.ToString).FirstOrDefault(Function(mac) mac <> "")
     End Function
 
     Private Sub setTextLanguage()

@@ -834,6 +834,8 @@ Public Class frmExamMC
     ''' </summary>
     Private Sub frmExamMC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DataGridView1.Visible = False
+        ' Mono's grid starts without a current cell, and renewGrid needs one.
+        DataGridView1.CurrentCell = DataGridView1(0, 0)
         lblTimeRemain.Visible = False
         lblTimeRemainText.Visible = False
         lblItemsSelected.Visible = False
@@ -895,7 +897,7 @@ Public Class frmExamMC
                 newFileName = newFileName & "_" & txbFirstName.Text.Substring(0, 1) & "_" & txbLastName.Text & ".txt"
                 ' With examSaveFilePath set, only the file name is kept and placed in that folder.
                 If My.Settings.examSaveFilePath <> "" Then
-                    newFileName = newFileName.Substring(newFileName.LastIndexOf("\") + 1, newFileName.Length - newFileName.LastIndexOf("\") - 1)
+                    newFileName = IO.Path.GetFileName(newFileName) ' \ on Windows, / under Mono on Linux
                     newFileName = My.Settings.examSaveFilePath & "\" & newFileName
                 End If
             End If
@@ -948,7 +950,7 @@ Public Class frmExamMC
                 If fileName.Contains(".") Then
                     newFileName = fileName.Substring(0, fileName.LastIndexOf("."))
                     newFileName = newFileName & "_" & txbFirstName.Text.Substring(0, 1) & "_" & txbLastName.Text & ".txt"
-                    newFileName = newFileName.Substring(newFileName.LastIndexOf("\") + 1, newFileName.Length - newFileName.LastIndexOf("\") - 1)
+                    newFileName = IO.Path.GetFileName(newFileName) ' \ on Windows, / under Mono on Linux
                     newFileName = "C:\" & newFileName
                 End If
                 'Else continue with the file as is

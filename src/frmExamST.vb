@@ -62,6 +62,8 @@ Public Class frmExamST
 
     Private Sub frmExamST_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DataGridView1.Visible = False
+        ' Mono's grid starts without a current cell, and renewGrid needs one.
+        DataGridView1.CurrentCell = DataGridView1(0, 0)
         lblTimeRemain.Visible = False
         lblTimeRemainText.Visible = False
         lblItemsSelected.Visible = False
@@ -636,7 +638,7 @@ Public Class frmExamST
             If My.Settings.examSaveFilePath <> "" Then
                 ' With a save folder set, only the file name part is kept and placed in that
                 ' folder.
-                newFileName = newFileName.Substring(newFileName.LastIndexOf("\") + 1, newFileName.Length - newFileName.LastIndexOf("\") - 1)
+                newFileName = IO.Path.GetFileName(newFileName) ' \ on Windows, / under Mono on Linux
                 newFileName = My.Settings.examSaveFilePath & "\" & newFileName
             End If
         End If

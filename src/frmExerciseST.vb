@@ -100,10 +100,10 @@ Public Class frmExerciseST
         upperRange = frmMain.upperRange
         lowerRange = frmMain.lowerRange
 
-        ' An empty setting falls back to "en_US", which is also written back to the setting.
+        ' An empty setting falls back to "en-US", which is also written back to the setting.
         If My.Settings.Language <> "" Then
             Me.MyCulture = My.Settings.Language
-        Else : Me.MyCulture = "en_US" : My.Settings.Language = "en_US"
+        Else : Me.MyCulture = "en-US" : My.Settings.Language = "en-US"
         End If
         Me.ToolStripDropDownBtnCulture.Text = My.Settings.Language
         clearInputArea()

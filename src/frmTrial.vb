@@ -61,7 +61,8 @@ Public Class frmTrial
 
         Dim macAddress() As System.Net.NetworkInformation.NetworkInterface
         macAddress = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces
-        Return macAddress(0).GetPhysicalAddress.ToString
+        ' Under Mono on Linux the loopback interface comes first and has no address.
+        Return macAddress.Select(Function(nic) nic.GetPhysicalAddress.ToString).FirstOrDefault(Function(mac) mac <> "")
     End Function
 
     Private Sub btnTrial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTrial.Click
@@ -195,7 +196,7 @@ Public Class frmTrial
     Private Sub connectToServer()
         Threading.Thread.Sleep(1000)
         Try
-            client = New TCPControl("203.0.113.10", 64555)
+            client = New TCPControl(My.Settings.serverAddress, 64555)
             AddHandler client.messageReceived, AddressOf OnlineReceived
             If client.client.Connected Then
                 client.send(message)

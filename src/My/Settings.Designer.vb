@@ -341,6 +341,15 @@ Namespace My
                 Me("Freesessions") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("203.0.113.10")>  _
+        Public ReadOnly Property serverAddress() As String
+            Get
+                Return CType(Me("serverAddress"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,91 @@
+Public Class ExamTests
+    Inherits UiTest
+
+    <Fact>
+    Sub TypedExamShowsPicturesScoresAndSavesAReadOnlyReport()
+        Dim folder As String = TempFolder()
+        Dim examFile As String = StudyFile(folder, "exam.txt", 6, {"one", "un", "", "", "", "", Picture()}, {"two", "deux"}, {"three", "trois"})
+        File.WriteAllText(examFile, "PSTUDYEXAMFILE" & vbLf & File.ReadAllText(examFile))
+        Dim exam = Forms.frmExamST
+        exam.Show()
+        FileAnswers.Enqueue(examFile)
+        exam.btnLoadExamFile.PerformClick()
+        Assert.Equal(3, exam.myItems.Count)
+        exam.btnStartExam.PerformClick()
+        Assert.Contains("niet alle velden ingevuld", Messages)
+        exam.txbFirstName.Text = "Jan"
+        exam.txbLastName.Text = "Peeters"
+        exam.txbClass.Text = "5A"
+        exam.txbMaxDur.Text = "60"
+        exam.btnStartExam.PerformClick()
+        Dim window = Application.OpenForms.OfType(Of Global.PStudy.frmPicture).Single()
+        Assert.True(window.Visible)
+        exam.txbAnswer.Text = " one "
+        PressEnter(exam.txbAnswer)
+        Assert.False(window.Visible)
+        exam.txbAnswer.Text = "deux"
+        PressEnter(exam.txbAnswer)
+        exam.txbAnswer.Text = "three"
+        PressEnter(exam.txbAnswer)
+        Assert.Equal("0", exam.lblItemsSelectedText.Text)
+
+        exam.btnShowResults.PerformClick()
+        Assert.Equal(Math.Round(2 / 3 * 100) & " %", exam.lblScoreText.Text)
+        Assert.Equal({"OK", "NOT OK", "OK"}, exam.DataGridView1.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(row) row.Cells(3).Value))
+        exam.btnSaveResults.PerformClick()
+        Dim report As String = Path.Combine(folder, "exam_J_Peeters.txt")
+        Assert.True(File.GetAttributes(report).HasFlag(FileAttributes.ReadOnly))
+        Assert.Equal("two" & vbTab & "deux" & vbTab & "NOT OK" & vbTab & "0", File.ReadAllLines(report)(9))
+    End Sub
+
+    <Fact>
+    Sub TypedExamFillsInTheUnansweredItemsWhenTimeRunsOut()
+        Dim exam = Forms.frmExamST
+        exam.Show()
+        FileAnswers.Enqueue(StudyFile(TempFolder(), "study.txt", 6, {"one", "un"}, {"two", "deux"}))
+        exam.btnLoadExamFile.PerformClick()
+        exam.txbFirstName.Text = "Jan"
+        exam.txbLastName.Text = "Peeters"
+        exam.txbClass.Text = "5A"
+        exam.txbMaxDur.Text = "1"
+        exam.btnStartExam.PerformClick()
+        Assert.True(WaitFor(Function() exam.btnShowResults.Enabled))
+        Assert.Equal({"one", "two"}, exam.myAnswers.Cast(Of Global.PStudy.frmExamST.Answer).Select(Function(answer) answer.expectedAnswer))
+        Assert.All(exam.myAnswers.Cast(Of Global.PStudy.frmExamST.Answer), Sub(answer) Assert.Equal("not correct", answer.answerEvaluation))
+    End Sub
+
+    <Fact>
+    Sub MultipleChoiceTakesOneTickAndSavesItsReportInTheExamFolder()
+        Dim folder As String = TempFolder()
+        Settings.examSaveFilePath = TempFolder()
+        Dim exam = Forms.frmExamMC
+        exam.Show()
+        FileAnswers.Enqueue(StudyFile(folder, "mc.txt", 6, {"one", "un", "uno", "eins", "", " "}, {"two", "deux", "dos"}))
+        exam.btnLoadExamFile.PerformClick()
+        exam.txbFirstName.Text = "Jan"
+        exam.txbLastName.Text = "Peeters"
+        exam.txbClass.Text = "5A"
+        exam.txbMaxDur.Text = "60"
+        exam.btnStartExam.PerformClick()
+        Dim choices = {exam.txbMC1, exam.txbMC2, exam.txbMC3, exam.txbMC4, exam.txbMC5}
+        Dim boxes = {exam.ckbDescr1, exam.ckbDescr2, exam.ckbDescr3, exam.ckbDescr4, exam.ckbDescr5}
+        Assert.Equal({"eins", "one", "uno"}, choices.Where(Function(choice) choice.Visible).Select(Function(choice) choice.Text).OrderBy(Function(text) text))
+        boxes(0).Checked = True
+        boxes(1).Checked = True
+        exam.btnConfrimSelection.PerformClick()
+        Assert.Equal(0, exam.exCounter)
+        boxes(Array.FindIndex(choices, Function(choice) choice.Text = "one")).Checked = True
+        boxes(Array.FindIndex(choices, Function(choice) choice.Text <> "one" And choice.Visible)).Checked = False
+        boxes(Array.FindLastIndex(choices, Function(choice) choice.Text <> "one" And choice.Visible)).Checked = False
+        exam.btnConfrimSelection.PerformClick()
+        boxes(Array.FindIndex(choices, Function(choice) choice.Text = "dos")).Checked = True
+        exam.btnConfrimSelection.PerformClick()
+
+        Dim report As String = Path.Combine(Settings.examSaveFilePath, "mc_J_Peeters.txt")
+        Assert.True(File.GetAttributes(report).HasFlag(FileAttributes.ReadOnly))
+        Assert.Contains("two" & vbTab & "dos" & vbTab & "not correct" & vbTab & "0", File.ReadAllLines(report))
+        exam.btnShowResults.PerformClick()
+        Assert.Equal("50 %", exam.lblScoreText.Text)
+        Settings.examSaveFilePath = ""
+    End Sub
+End Class
