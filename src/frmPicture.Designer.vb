@@ -42,7 +42,7 @@ Partial Class frmPicture
         Me.ControlBox = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.ShowInTaskbar = False
-        Me.TopMost = True
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmPicture"
         Me.Text = "PSTUDY - Picture"

@@ -1,6 +1,5 @@
 ''' <summary>
-''' Shows the picture of the item that the exercise or exam has on screen, without taking the focus
-''' from the answer box.
+''' Shows the picture of the item that the exercise or exam has on screen.
 ''' </summary>
 Public Class frmPicture
     Private itemImage As Image
@@ -14,8 +13,14 @@ Public Class frmPicture
         End Set
     End Property
 
+    Private Sub frmPicture_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' In the bottom right corner, away from the question and the answer.
+        Me.Location = Screen.PrimaryScreen.WorkingArea.Location + Screen.PrimaryScreen.WorkingArea.Size - Me.Size
+    End Sub
+
     Public Sub startDisplay()
         PictureBox1.Image = itemImage
+        If Me.Owner Is Nothing Then Me.Owner = Form.ActiveForm
         Me.Show()
     End Sub
 
@@ -27,6 +32,9 @@ Public Class frmPicture
         If Not Me.IsDisposed Then Me.Hide()
     End Sub
 
+    ''' <summary>
+    ''' The answer box of the window that shows the item keeps the focus.
+    ''' </summary>
     Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean
         Get
             Return True
