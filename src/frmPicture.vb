@@ -20,6 +20,7 @@ Public Class frmPicture
 
     Public Sub startDisplay()
         PictureBox1.Image = itemImage
+        ' Kept above the exercise or exam window that shows the item.
         If Me.Owner Is Nothing Then Me.Owner = Form.ActiveForm
         Me.Show()
     End Sub
