@@ -27,6 +27,7 @@ Partial Class formDict
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.DictToolStripMenuItem = New System.Windows.Forms.ToolStripDropDownButton()
         Me.OpenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenTextFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveAsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CloseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -69,7 +70,7 @@ Partial Class formDict
         'DictToolStripMenuItem
         '
         Me.DictToolStripMenuItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.DictToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenToolStripMenuItem, Me.SaveToolStripMenuItem, Me.SaveAsToolStripMenuItem, Me.SaveAsExamFileToolStripMenuItem, Me.CloseToolStripMenuItem})
+        Me.DictToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenToolStripMenuItem, Me.OpenTextFileToolStripMenuItem, Me.SaveToolStripMenuItem, Me.SaveAsToolStripMenuItem, Me.SaveAsExamFileToolStripMenuItem, Me.CloseToolStripMenuItem})
         Me.DictToolStripMenuItem.Image = CType(resources.GetObject("DictToolStripMenuItem.Image"), System.Drawing.Image)
         Me.DictToolStripMenuItem.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.DictToolStripMenuItem.Name = "DictToolStripMenuItem"
@@ -81,6 +82,11 @@ Partial Class formDict
         Me.OpenToolStripMenuItem.Name = "OpenToolStripMenuItem"
         Me.OpenToolStripMenuItem.Size = New System.Drawing.Size(114, 22)
         Me.OpenToolStripMenuItem.Text = "Open"
+        '
+        'OpenTextFileToolStripMenuItem
+        '
+        Me.OpenTextFileToolStripMenuItem.Name = "OpenTextFileToolStripMenuItem"
+        Me.OpenTextFileToolStripMenuItem.Text = "Open Text File"
         '
         'SaveToolStripMenuItem
         '
@@ -236,6 +242,7 @@ Partial Class formDict
     Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CloseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenTextFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaveAsExamFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -150,6 +150,16 @@ Public Class formDict
         End If
     End Sub
 
+    Private Sub OpenTextFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenTextFileToolStripMenuItem.Click
+        dictFileName = OpenDictFile()
+        If dictFileName <> "" Then
+            myDictItems.Clear()
+            clrDataGrid()
+            readtextFile(dictFileName)
+            renewGrid()
+        End If
+    End Sub
+
     ''' <summary>
     ''' Returns "" when the dialog is closed without a file, and callers treat "" as nothing chosen.
     ''' </summary>
@@ -182,6 +192,7 @@ Public Class formDict
             If lineArray(0) = "PSTUDYEXAMFILE" Then
                 MsgBox("THIS IS AN EXAMINATION FILE AND CAN NOT BE OPENED")
                 examfile = True
+                Me.dictFileName = "" ' so Save leaves the refused file as it was
             Else
 
                 For i = 0 To lineArray.Count - 1
@@ -677,8 +688,9 @@ Public Class formDict
 
 
     ''' <summary>
-    ''' Same layout as writeFile with the marker line first, so readFile and readtextFile refuse the
-    ''' result.
+    ''' The marker line first, so readFile and readtextFile refuse the result, then the fields at the
+    ''' places the exams read them: description, explanation, chronology, group, multiplechoice1,
+    ''' multiplechoice2, picture, empty where the dictionary has nothing.
     ''' </summary>
     Sub writeExamFile(filename As String)
         Dim item As New dictItem
@@ -703,7 +715,7 @@ Public Class formDict
             Else
                 item.picture = ""
             End If
-            ExamFileDesc = sObs.ObfuscateString(item.description) & vbTab & sObs.ObfuscateString(item.explanation) & vbTab & sObs.ObfuscateString(item.group) & vbTab & item.picture
+            ExamFileDesc = sObs.ObfuscateString(item.description) & vbTab & sObs.ObfuscateString(item.explanation) & vbTab & vbTab & sObs.ObfuscateString(item.group) & vbTab & vbTab & vbTab & item.picture
             dictObjWriter.WriteLine(ExamFileDesc)
         Next
         dictObjWriter.Close()
@@ -720,6 +732,7 @@ Public Class formDict
             If lineArray(0) = "PSTUDYEXAMFILE" Then
                 MsgBox("THIS IS AN EXAMINATION FILE AND CAN NOT BE OPENED")
                 examfile = True
+                Me.dictFileName = "" ' so Save leaves the refused file as it was
             Else
 
                 For i = 0 To lineArray.Count - 1
@@ -743,9 +756,9 @@ Public Class formDict
                 Next
                 Call addDictItemMyList(lineWords(0), lineWords(1), lineWords(2), lineWords(3))
             Loop
-            dictObjReader.Close() ' Close the file.
             Me.Text = "PSTUDY - " & dictFileName
         End If
+        dictObjReader.Close() ' Close the file.
         examfile = False
         CloseToolStripMenuItem.Enabled = True
         SaveToolStripMenuItem.Enabled = True

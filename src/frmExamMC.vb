@@ -696,6 +696,7 @@ Public Class frmExamMC
     Private Sub stopExamExercise()
 
         clearInputArea()
+        exPicture.endDisplay()
         btnShowResults.Enabled = True
         Try
             saveResults()

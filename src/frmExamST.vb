@@ -475,8 +475,6 @@ Public Class frmExamST
                 Else
                     answerCorr = False
                 End If
-                ' Only description mode closes the picture window after an answer.
-                exPicture.endDisplay()
             ElseIf rbtnExplanation.Checked = True Then
                 exAnswer.expectedAnswer = exItem.explanation
                 If Trim(txbAnswer.Text) = Trim(exItem.explanation) Then
@@ -486,6 +484,8 @@ Public Class frmExamST
                     answerCorr = False
                 End If
             End If
+            ' Both modes close the picture window after an answer.
+            exPicture.endDisplay()
 
             exAnswer.answerGiven = txbAnswer.Text
             If answerCorr = True Then
@@ -528,6 +528,7 @@ Public Class frmExamST
 
     Private Sub stopExamExercise()
         clearInputArea()
+        exPicture.endDisplay()
         btnShowResults.Enabled = True
     End Sub
 

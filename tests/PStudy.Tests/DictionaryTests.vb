@@ -1,11 +1,12 @@
 Public Class DictionaryTests
     Inherits UiTest
 
-    Private Function OpenDictionary(fileName As String) As Global.PStudy.formDict
+    Private Function OpenDictionary(fileName As String, Optional plainText As Boolean = False) As Global.PStudy.formDict
         Forms.frmMain.DictionaryToolStripMenuItem.PerformClick()
         Dim dictionary = Forms.formDict
         FileAnswers.Enqueue(fileName)
-        dictionary.OpenToolStripMenuItem.PerformClick()
+        Dim entry = If(plainText, dictionary.OpenTextFileToolStripMenuItem, dictionary.OpenToolStripMenuItem)
+        entry.PerformClick()
         Return dictionary
     End Function
 
@@ -49,21 +50,40 @@ Public Class DictionaryTests
     End Sub
 
     <Fact>
-    Sub ExamFileIsRefusedByTheDictionaryAndLoadedByTheExam()
+    Sub ExamFileIsRefusedAndLeftAloneByTheDictionaryAndLoadedByTheExam()
         Dim folder As String = TempFolder()
-        Dim dictionary = OpenDictionary(StudyFile(folder, "dict.txt", 3, {"house", "maison", "home", ""}))
+        Dim png As String = Picture()
+        Dim dictionary = OpenDictionary(StudyFile(folder, "dict.txt", 3, {"house", "maison", "home", png}, {"tree", "arbre", "nature", ""}))
         Dim examFile As String = Path.Combine(folder, "exam.txt")
         FileAnswers.Enqueue(examFile)
         dictionary.SaveAsExamFileToolStripMenuItem.PerformClick()
+        Dim written As Byte() = File.ReadAllBytes(examFile)
 
         dictionary.CloseToolStripMenuItem.PerformClick()
-        FileAnswers.Enqueue(examFile)
-        dictionary.OpenToolStripMenuItem.PerformClick()
-        Assert.Contains("THIS IS AN EXAMINATION FILE AND CAN NOT BE OPENED", Messages)
-        Assert.Equal(0, dictionary.myDictItems.Count)
+        For Each entry In {dictionary.OpenToolStripMenuItem, dictionary.OpenTextFileToolStripMenuItem}
+            FileAnswers.Enqueue(examFile)
+            entry.PerformClick()
+            Assert.Contains("THIS IS AN EXAMINATION FILE AND CAN NOT BE OPENED", Messages)
+            Assert.Equal(0, dictionary.myDictItems.Count)
+            dictionary.SaveToolStripMenuItem.PerformClick()
+            Assert.Equal(written, File.ReadAllBytes(examFile))
+        Next
         Using exam As New Global.PStudy.frmExamST
             exam.readFile(examFile)
-            Assert.Equal("house", CType(exam.myItems.Cast(Of Object).Single(), Global.PStudy.frmExamST.Item).description)
+            Dim house = CType(exam.myItems(0), Global.PStudy.frmExamST.Item)
+            Assert.Equal({"house", "maison", "", "home", "", "", png}, {house.description, house.explanation, house.chronology, house.group, house.multiplechoice1, house.multiplechoice2, house.picture})
+            Assert.Equal("nature", CType(exam.myItems(1), Global.PStudy.frmExamST.Item).group)
         End Using
+    End Sub
+
+    <Fact>
+    Sub OldPlainTextFileOpensAndIsSavedObfuscated()
+        Dim folder As String = TempFolder()
+        Dim plain As String = Path.Combine(folder, "old.txt")
+        File.WriteAllLines(plain, {"house" & vbTab & "maison" & vbTab & "home", "tree" & vbTab & "arbre"})
+        Dim dictionary = OpenDictionary(plain, plainText:=True)
+        Assert.Equal({"house", "tree"}, dictionary.DataGridView1.Rows.Cast(Of DataGridViewRow).Take(2).Select(Function(row) row.Cells(1).Value))
+        dictionary.SaveToolStripMenuItem.PerformClick()
+        Assert.Equal(File.ReadAllLines(StudyFile(folder, "expected.txt", 3, {"house", "maison", "home", ""}, {"tree", "arbre", "", ""})), File.ReadAllLines(plain))
     End Sub
 End Class

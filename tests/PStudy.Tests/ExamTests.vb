@@ -1,6 +1,15 @@
 Public Class ExamTests
     Inherits UiTest
 
+    Private Sub SignInAndStart(exam As Form, seconds As String)
+        Dim field = Function(name As String) exam.Controls.Find(name, True).Single()
+        field("txbFirstName").Text = "Jan"
+        field("txbLastName").Text = "Peeters"
+        field("txbClass").Text = "5A"
+        field("txbMaxDur").Text = seconds
+        CType(field("btnStartExam"), Button).PerformClick()
+    End Sub
+
     <Fact>
     Sub TypedExamShowsPicturesScoresAndSavesAReadOnlyReport()
         Dim folder As String = TempFolder()
@@ -13,11 +22,7 @@ Public Class ExamTests
         Assert.Equal(3, exam.myItems.Count)
         exam.btnStartExam.PerformClick()
         Assert.Contains("niet alle velden ingevuld", Messages)
-        exam.txbFirstName.Text = "Jan"
-        exam.txbLastName.Text = "Peeters"
-        exam.txbClass.Text = "5A"
-        exam.txbMaxDur.Text = "60"
-        exam.btnStartExam.PerformClick()
+        SignInAndStart(exam, "60")
         Dim window = Application.OpenForms.OfType(Of Global.PStudy.frmPicture).Single()
         Assert.True(window.Visible)
         exam.txbAnswer.Text = " one "
@@ -39,19 +44,24 @@ Public Class ExamTests
     End Sub
 
     <Fact>
-    Sub TypedExamFillsInTheUnansweredItemsWhenTimeRunsOut()
+    Sub TypedExamInExplanationModeHidesPicturesAndFillsInTheUnansweredItemsWhenTimeRunsOut()
         Dim exam = Forms.frmExamST
         exam.Show()
-        FileAnswers.Enqueue(StudyFile(TempFolder(), "study.txt", 6, {"one", "un"}, {"two", "deux"}))
+        FileAnswers.Enqueue(StudyFile(TempFolder(), "study.txt", 6, {"one", "un", "", "", "", "", Picture()}, {"two", "deux"}, {"three", "trois", "", "", "", "", Picture()}))
         exam.btnLoadExamFile.PerformClick()
-        exam.txbFirstName.Text = "Jan"
-        exam.txbLastName.Text = "Peeters"
-        exam.txbClass.Text = "5A"
-        exam.txbMaxDur.Text = "1"
-        exam.btnStartExam.PerformClick()
+        exam.rbtnExplanation.Checked = True
+        SignInAndStart(exam, "2")
+        Dim window = Application.OpenForms.OfType(Of Global.PStudy.frmPicture).Single()
+        exam.txbAnswer.Text = "un"
+        PressEnter(exam.txbAnswer)
+        Assert.False(window.Visible)
+        exam.txbAnswer.Text = "deux"
+        PressEnter(exam.txbAnswer)
+        Assert.True(window.Visible)
         Assert.True(WaitFor(Function() exam.btnShowResults.Enabled))
-        Assert.Equal({"one", "two"}, exam.myAnswers.Cast(Of Global.PStudy.frmExamST.Answer).Select(Function(answer) answer.expectedAnswer))
-        Assert.All(exam.myAnswers.Cast(Of Global.PStudy.frmExamST.Answer), Sub(answer) Assert.Equal("not correct", answer.answerEvaluation))
+        Assert.False(window.Visible)
+        Assert.Equal({"un", "deux", "trois"}, exam.myAnswers.Cast(Of Global.PStudy.frmExamST.Answer).Select(Function(answer) answer.expectedAnswer))
+        Assert.Equal({"OK", "OK", "not correct"}, exam.myAnswers.Cast(Of Global.PStudy.frmExamST.Answer).Select(Function(answer) answer.answerEvaluation))
     End Sub
 
     <Fact>
@@ -62,11 +72,7 @@ Public Class ExamTests
         exam.Show()
         FileAnswers.Enqueue(StudyFile(folder, "mc.txt", 6, {"one", "un", "uno", "eins", "", " "}, {"two", "deux", "dos"}))
         exam.btnLoadExamFile.PerformClick()
-        exam.txbFirstName.Text = "Jan"
-        exam.txbLastName.Text = "Peeters"
-        exam.txbClass.Text = "5A"
-        exam.txbMaxDur.Text = "60"
-        exam.btnStartExam.PerformClick()
+        SignInAndStart(exam, "60")
         Dim choices = {exam.txbMC1, exam.txbMC2, exam.txbMC3, exam.txbMC4, exam.txbMC5}
         Dim boxes = {exam.ckbDescr1, exam.ckbDescr2, exam.ckbDescr3, exam.ckbDescr4, exam.ckbDescr5}
         Assert.Equal({"eins", "one", "uno"}, choices.Where(Function(choice) choice.Visible).Select(Function(choice) choice.Text).OrderBy(Function(text) text))
@@ -87,5 +93,18 @@ Public Class ExamTests
         exam.btnShowResults.PerformClick()
         Assert.Equal("50 %", exam.lblScoreText.Text)
         Settings.examSaveFilePath = ""
+    End Sub
+
+    <Fact>
+    Sub MultipleChoiceHidesThePictureWhenTimeRunsOut()
+        Dim exam = Forms.frmExamMC
+        exam.Show()
+        FileAnswers.Enqueue(StudyFile(TempFolder(), "mc.txt", 6, {"one", "un", "uno", "", "", "", Picture()}, {"two", "deux", "dos"}))
+        exam.btnLoadExamFile.PerformClick()
+        SignInAndStart(exam, "1")
+        Dim window = Application.OpenForms.OfType(Of Global.PStudy.frmPicture).Single()
+        Assert.True(window.Visible)
+        Assert.True(WaitFor(Function() exam.btnShowResults.Enabled))
+        Assert.False(window.Visible)
     End Sub
 End Class
