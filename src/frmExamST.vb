@@ -464,7 +464,7 @@ Public Class frmExamST
         Dim answerCorr As Boolean
 
         If e.KeyCode = Keys.Enter Then
-            e.Handled = True
+            e.SuppressKeyPress = True
             If rbtnDescription.Checked = True Then
                 exAnswer.expectedAnswer = exItem.description
                 ' Both sides are trimmed, so leading and trailing spaces are ignored, but spaces

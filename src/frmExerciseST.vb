@@ -548,7 +548,7 @@ Public Class frmExerciseST
                 Me.txtBoxExpected.Visible = False
             End If
             If e.KeyCode = Keys.Enter Then
-                e.Handled = True
+                e.SuppressKeyPress = True
                 ' The countdown is stopped before submitting so it cannot also call Answer for the
                 ' same item.
                 If Me.timerperitemrunning = True Then

@@ -20,9 +20,11 @@ Public Class frmPicture
 
     Public Sub startDisplay()
         PictureBox1.Image = itemImage
-        ' Kept above the exercise or exam window that shows the item.
-        If Me.Owner Is Nothing Then Me.Owner = Form.ActiveForm
+        ' Kept above the exercise or exam window that shows the item, the one that holds the keyboard.
+        If Me.Owner Is Nothing Then Me.Owner = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(window) window.ContainsFocus)
         Me.Show()
+        ' Mono gives the shown window the keyboard; the control that held it takes it back.
+        If Me.Owner IsNot Nothing AndAlso Me.Owner.ActiveControl IsNot Nothing Then Me.Owner.ActiveControl.Focus()
     End Sub
 
     ''' <summary>

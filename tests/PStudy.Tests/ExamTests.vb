@@ -28,6 +28,7 @@ Public Class ExamTests
         exam.txbAnswer.Text = " one "
         PressEnter(exam.txbAnswer)
         Assert.False(window.Visible)
+        Assert.Equal("", exam.txbAnswer.Text) ' Enter leaves nothing in the next item's box
         exam.txbAnswer.Text = "deux"
         PressEnter(exam.txbAnswer)
         exam.txbAnswer.Text = "three"

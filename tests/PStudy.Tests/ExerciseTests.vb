@@ -20,6 +20,7 @@ Public Class ExerciseTests
         exercise.btnStart.PerformClick()
         Assert.Equal("un", exercise.txbGiveWordValue.Text)
         Answer(exercise, " one ")
+        Assert.Equal("", exercise.txbAnswer.Text) ' Enter leaves nothing in the next item's box
         Answer(exercise, "tow")
         Assert.True(exercise.txtBoxExpected.Visible)
         Assert.Equal("two", exercise.txtBoxExpected.Text)

@@ -44,8 +44,12 @@ Public Module Ui
         Return True
     End Function
 
+    ''' <summary>Hands Enter to the box's own message handling as a keyboard does: key down, its character, key up.</summary>
     Sub PressEnter(box As Control)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Enter)})
+        Dim handle As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each kind As Integer In {&H100, &H102, &H101}
+            handle.Invoke(box, {Message.Create(box.Handle, kind, New IntPtr(Keys.Enter), IntPtr.Zero)})
+        Next
     End Sub
 
     Function TempFolder() As String
