@@ -75,6 +75,7 @@ Public Class SpeechModel : Implements IDisposable
     Protected Overridable Sub Dispose(disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
+                ThisVoice.Dispose()
             End If
         End If
         Me.disposedValue = True

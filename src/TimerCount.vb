@@ -20,7 +20,7 @@ End Sub
 Private Sub timerRunning()
     myTimer.Start()
     ' The timer keeps ticking until timerCountActive is set False.
-    While timerCountActive = True
+    While Threading.Volatile.Read(timerCountActive) = True
     End While
     myTimer.Stop()
     myTimer.Dispose()

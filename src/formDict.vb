@@ -168,7 +168,7 @@ Public Class formDict
         Dim openFileObject = New OpenFileDialog()
         openFileObject.Filter = "Text Files (*.txt)|*.txt"
         openFileObject.FilterIndex = 2
-        openFileObject.InitialDirectory = "c\"
+        openFileObject.InitialDirectory = "c:\"
         openFileObject.ShowDialog()
         If openFileObject.FileName <> "" Then
             openfilename = openFileObject.FileName
@@ -291,7 +291,7 @@ Public Class formDict
         saveFileObject.FilterIndex = 1
 
         'Set intial directory
-        saveFileObject.InitialDirectory = "c\"
+        saveFileObject.InitialDirectory = "c:\"
 
         'Create a filename
         saveFileObject.FileName = dictFileName
@@ -454,6 +454,8 @@ Public Class formDict
                 upperRow = DataGridView1.SelectedRows(i).Index
             End If
         Next
+        ' The new-row line holds no item and cannot be removed.
+        If DataGridView1.Rows(upperRow).IsNewRow Then upperRow = upperRow - 1
         ' Removes from upperRow downward so lower indexes stay valid. The grid row and the list
         ' item go in the same step to keep them aligned. Every row between lowerRow and upperRow
         ' is removed, selected or not. Example: selecting rows 2 and 5 removes 5, 4, 3 and 2.
@@ -540,9 +542,9 @@ Public Class formDict
                 Dim imageLocation As String = fileToInsert.FileName
                 ' The full-size image is what gets stored as text; the grid only shows the resized
                 ' copy.
-                pic2 = Image.FromFile(imageLocation)
                 Try
-                    pic = ResizeImage(Image.FromFile(imageLocation), dictIconSize)
+                    pic2 = Image.FromFile(imageLocation)
+                    pic = ResizeImage(pic2, dictIconSize)
                     ' Stops CellValueChanged from acting on the picture cell.
                     dictRenewGridBool = True 'prevent an event
                     DataGridView1.Rows(dictCurrentRow).Cells(4).Value = pic
@@ -550,6 +552,7 @@ Public Class formDict
                     'convert image to text
                     exItem = CType(myDictItems(dictCurrentRow), formDict.dictItem)
                     exItem.picture = CStr(imageToText(pic2, imageLocation))
+                    pic2.Dispose() ' releases the image file
                     ' ArrayList holds boxed copies of the structure, so the changed copy must be
                     ' written back or the picture is lost.
                     myDictItems(dictCurrentRow) = exItem

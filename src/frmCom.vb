@@ -174,7 +174,11 @@ Public Class frmCom
         If MessageBox.Show("Are you sure you want to download " & Trim(listFTPFiles.SelectedItem), "confirm", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
             fileSavedName = saveFile()
             If fileSavedName <> "" Then
-                FTPDownloader.Download(Trim(listFTPFiles.SelectedItem), fileSavedName, True)
+                Try
+                    FTPDownloader.Download(Trim(listFTPFiles.SelectedItem), fileSavedName, True)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                End Try
             End If
         End If
     End Sub
@@ -184,7 +188,7 @@ Public Class frmCom
         Dim fileSavedPath As String = ""
         saveFileDialog1.Filter = "Text Files (*.txt)|*.txt|All Files (*.*)|*.*"
         saveFileDialog1.FilterIndex = 1
-        saveFileDialog1.InitialDirectory = "c\"
+        saveFileDialog1.InitialDirectory = "c:\"
         ' The dialog proposes the server's file name in the chosen local folder.
         saveFileDialog1.FileName = Trim(listFTPFiles.SelectedItem)
 
@@ -261,8 +265,13 @@ Public Class frmCom
             If fileSavedName <> "" Then
                 ' The main form reads the file only after Download has returned. It reads from the
                 ' dialog's path, then redraws its grid before this window closes.
+                Try
+                    FTPDownloader.Download(Trim(listFTPFiles.SelectedItem), fileSavedName, True)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
+                End Try
                 frmMain.fileName = fileSavedName
-                FTPDownloader.Download(Trim(listFTPFiles.SelectedItem), fileSavedName, True)
                 frmMain.readFile(Trim(saveFileDialog1.FileName))
                 frmMain.renewGrid()
                 Me.Close()
@@ -327,14 +336,18 @@ Public Class frmCom
     Private Sub btnUploadCurrentFile_Click(sender As Object, e As EventArgs) Handles btnUploadCurrentFile.Click
         Dim isExisting As Boolean = False
 
-        For Each foundFile As FTP.FTPfileInfo In FTPDownloader.ListDirectoryDetail("", False)
-            ' This is a substring test on the full local path. For example, "C:\data\vocab.txt"
-            ' matches a server entry "vocab.txt", and it also matches any entry whose name appears
-            ' elsewhere in that path.
-            If frmMain.fileName.Contains(foundFile.Filename) Then
-                isExisting = True
-            End If
-        Next
+        Try
+            For Each foundFile As FTP.FTPfileInfo In FTPDownloader.ListDirectoryDetail("", False)
+                ' The local file's name is compared, so "C:\data\vocab.txt" matches a server entry
+                ' "vocab.txt" and no other.
+                If IO.Path.GetFileName(frmMain.fileName) = foundFile.Filename Then
+                    isExisting = True
+                End If
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
 
         If isExisting Then
             MsgBox("Filename is already existing - you can not overwrite an existing file")

@@ -40,7 +40,7 @@ Public Class frmDownl
         myTimer.Start()
 
         ' Spins until the caller sets connected to True.
-        While (isconnected = 0)
+        While (Volatile.Read(isconnected) = 0)
         End While
         myTimer.Stop()
         myTimer.Dispose()

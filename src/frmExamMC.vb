@@ -218,14 +218,14 @@ Public Class frmExamMC
 
     Private Sub btnLoadExamFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadExamFile.Click
 
-        ' OpenFile returns "" when no file was chosen. readFile adds to myItems without clearing
-        ' it, so loading a second file extends the list the range refers to.
+        ' OpenFile returns "" when no file was chosen. A second file replaces the items of the first.
         fileName = OpenFile()
         If fileName = "" Then
             Exit Sub
         End If
         Try
             txbFilename.Text = fileName
+            myItems.Clear()
             readFile(fileName)
 
             Me.Text = "PSTUDY - " & fileName
@@ -235,6 +235,7 @@ Public Class frmExamMC
             numUpDownTo.Enabled = True
             setRangedisplaylimits()
         Catch ex As Exception
+            If objReader IsNot Nothing Then objReader.Close()
             MsgBox("an error has occurred" & Environment.NewLine & ex.ToString)
         End Try
 
@@ -247,7 +248,7 @@ Public Class frmExamMC
         OFD.Filter = "Text Files (*.txt)|*.txt|All Files (*.*)|*.*"
         ' FilterIndex is 1-based, so 2 preselects "All Files".
         OFD.FilterIndex = 2
-        OFD.InitialDirectory = "c\"
+        OFD.InitialDirectory = "c:\"
 
         OFD.ShowDialog()
 
@@ -268,9 +269,9 @@ Public Class frmExamMC
     ''' newItem and throw. Every field except the picture goes through sObs before it is stored.
     ''' </summary>
     Sub readFile(ByVal filename As String)
-        ' ReadWrite access needs write permission on the file. A failure throws to
+        ' The file is only read, so a read-only file loads too. A failure throws to
         ' btnLoadExamFile_Click, which shows the error.
-        fileStream = New FileStream(filename, FileMode.Open, FileAccess.ReadWrite)
+        fileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
         objReader = New StreamReader(fileStream)
 
         Dim newItem(7) As String
@@ -401,10 +402,13 @@ Public Class frmExamMC
     Private Sub btnStartExam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartExam.Click
         ' upperRange - lowerRange > 0 means at least two items, so a range with From equal to To
         ' is refused, as in checkBtnStartEnabled.
-        If upperRange - lowerRange > 0 And txbFirstName.Text <> "" And txbLastName.Text <> "" And txbClass.Text <> "" And fileLoaded Then
+        If upperRange - lowerRange > 0 And txbFirstName.Text <> "" And txbLastName.Text <> "" And txbClass.Text <> "" And fileLoaded And IsNumeric(txbMaxDur.Text) Then
             exTimer = New TimerCount(1000, lblTimeRemainText)
             AddHandler exTimer.timerToggle, AddressOf lblCount
             exCounter = 0
+            correctAnswCount = 0
+            myAnswers.Clear()
+            resultssaved = False
             ' The countdown starts from the typed duration in seconds. lblCount does arithmetic on
             ' this text, so it must be a number.
             lblTimeRemainText.Text = txbMaxDur.Text
@@ -685,6 +689,7 @@ Public Class frmExamMC
             Else
                 lblTimeRemainText.Text = 0
                 exTimer.timerCountActive = False
+                exRunning = False
                 completeAnswerList()
                 stopExamExercise()
             End If
@@ -891,10 +896,9 @@ Public Class frmExamMC
         'First save the results in the directory of the datafile
         Try
             Dim answerline As String
-            ' Without a "." in fileName, newFileName keeps whatever it already held. If that is
-            ' empty, the StreamWriter throws and the fallback below runs.
-            If fileName.Contains(".") Then
-                newFileName = fileName.Substring(0, fileName.LastIndexOf("."))
+            ' Without a "." in fileName, the whole name is kept.
+            If fileName <> "" Then
+                newFileName = If(fileName.Contains("."), fileName.Substring(0, fileName.LastIndexOf(".")), fileName)
                 newFileName = newFileName & "_" & txbFirstName.Text.Substring(0, 1) & "_" & txbLastName.Text & ".txt"
                 ' With examSaveFilePath set, only the file name is kept and placed in that folder.
                 If My.Settings.examSaveFilePath <> "" Then
@@ -934,8 +938,7 @@ Public Class frmExamMC
 
             ' The file is marked read-only only after the writer is closed.
             File.SetAttributes(newFileName, File.GetAttributes(newFileName) Or FileAttributes.ReadOnly)
-            ' Set only after every step above succeeded. It is never reset in this class, so once
-            ' it is set, later calls skip the fallback.
+            ' Set only after every step above succeeded. btnStartExam_Click resets it for each exam.
             resultssaved = True
 
         Catch ex As Exception
@@ -945,11 +948,10 @@ Public Class frmExamMC
         'If the results are not save in the datafile directory save the results in a local directory
 
         If Not resultssaved Then
-            ' The fallback writes the same file name into the root of C:. When fileName has no
-            ' ".", the path left from the first attempt is used unchanged.
+            ' The fallback writes the same file name into the root of C:.
             Try
-                If fileName.Contains(".") Then
-                    newFileName = fileName.Substring(0, fileName.LastIndexOf("."))
+                If fileName <> "" Then
+                    newFileName = If(fileName.Contains("."), fileName.Substring(0, fileName.LastIndexOf(".")), fileName)
                     newFileName = newFileName & "_" & txbFirstName.Text.Substring(0, 1) & "_" & txbLastName.Text & ".txt"
                     newFileName = IO.Path.GetFileName(newFileName) ' \ on Windows, / under Mono on Linux
                     newFileName = "C:\" & newFileName

@@ -225,6 +225,7 @@ Public Class frmExamST
         If fileName <> "" Then
             Try
                 txbFilename.Text = fileName
+                myItems.Clear()
                 readFile(fileName)
                 Me.Text = "PSTUDY - " & fileName
                 fileLoaded = True
@@ -232,6 +233,7 @@ Public Class frmExamST
                 numUpDownTo.Enabled = True
                 setRangedisplaylimits()
             Catch ex As Exception
+                If objReader IsNot Nothing Then objReader.Close()
                 MsgBox("an error has occurred" & Environment.NewLine & ex.ToString)
             End Try
         End If
@@ -247,7 +249,7 @@ Public Class frmExamST
             .Filter = "Text Files (*.txt)|*.txt|All Files (*.*)|*.*"
             ' Index 2 selects the All Files filter.
             .FilterIndex = 2
-            .InitialDirectory = "c\"
+            .InitialDirectory = "c:\"
             .ShowDialog()
         End With
         If ofd.FileName <> "" Then
@@ -258,7 +260,7 @@ Public Class frmExamST
     End Function
 
     Public Sub readFile(ByVal filename As String)
-        fileStream = New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.ReadWrite)
+        fileStream = New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
         objReader = New System.IO.StreamReader(fileStream)
 
         ' Eight slots are shared by every line read; each line's fields are copied in and the
@@ -370,10 +372,12 @@ Public Class frmExamST
     Private Sub btnStartExam_Click(sender As Object, e As EventArgs) Handles btnStartExam.Click
         ' Start needs upperRange - lowerRange > 0, so a range of a single item never starts;
         ' checkBtnStartEnabled uses the same limit.
-        If upperRange - lowerRange > 0 And txbFirstName.Text <> "" And txbLastName.Text <> "" And txbClass.Text <> "" And fileLoaded = True Then
+        If upperRange - lowerRange > 0 And txbFirstName.Text <> "" And txbLastName.Text <> "" And txbClass.Text <> "" And fileLoaded = True And IsNumeric(txbMaxDur.Text) Then
             exTimer = New TimerCount(1000, lblTimeRemainText)
             AddHandler exTimer.timerToggle, AddressOf lblCount
             exCounter = 0
+            correctAnswCount = 0
+            myAnswers.Clear()
             ' The countdown starts from whatever was typed in the duration box.
             lblTimeRemainText.Text = txbMaxDur.Text
             lblItemsSelectedText.Text = upperRange - lowerRange + 1
@@ -520,6 +524,7 @@ Public Class frmExamST
             Else
                 lblTimeRemainText.Text = 0
                 exTimer.timerCountActive = False
+                exRunning = False
                 stopExamExercise()
                 completeAnswerList()
             End If
@@ -631,10 +636,9 @@ Public Class frmExamST
 
     Private Sub btnSaveResults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveResults.Click
         ' The report is named after the exam file: C:\exams\set1.txt for first name J... and last
-        ' name Doe gives C:\exams\set1_J_Doe.txt. Without a dot in the path, newFileName keeps its
-        ' previous value.
-        If fileName.Contains(".") = True Then
-            newFileName = fileName.Substring(0, fileName.LastIndexOf("."))
+        ' name Doe gives C:\exams\set1_J_Doe.txt. A path without a dot keeps its whole name.
+        If fileName <> "" Then
+            newFileName = If(fileName.Contains("."), fileName.Substring(0, fileName.LastIndexOf(".")), fileName)
             newFileName = newFileName & "_" & txbFirstName.Text.Substring(0, 1) & "_" & txbLastName.Text & ".txt"
             If My.Settings.examSaveFilePath <> "" Then
                 ' With a save folder set, only the file name part is kept and placed in that
@@ -643,7 +647,14 @@ Public Class frmExamST
                 newFileName = My.Settings.examSaveFilePath & "\" & newFileName
             End If
         End If
-        Dim objWriter As New System.IO.StreamWriter(newFileName)
+        Dim objWriter As System.IO.StreamWriter
+        Try
+            objWriter = New System.IO.StreamWriter(newFileName)
+        Catch ex As Exception
+            ' An earlier report of the same student is read-only and stays as it is.
+            MsgBox("Unable to save results" & Environment.NewLine & ex.Message)
+            Exit Sub
+        End Try
         objWriter.WriteLine(lblFirstName.Text & " " & txbFirstName.Text)
         objWriter.WriteLine(lblLastName.Text & " " & txbLastName.Text)
         objWriter.WriteLine(lblClass.Text & " " & txbClass.Text)

@@ -458,7 +458,7 @@ Public Class frmExerciseST
         If showPreViewSelection = True Then showExpected()
 
         ''to activate timer control
-        If txbTimePerItem.Text <> "" Then
+        If IsNumeric(txbTimePerItem.Text) Then
             Me.exTimer = New TimerCount(1000, lblTimeRemainText)
             AddHandler Me.exTimer.timerToggle, AddressOf lblCount
             Me.timerperitemrunning = True
@@ -525,7 +525,7 @@ Public Class frmExerciseST
         Catch ex As Exception
         End Try
         speechstartingpoint = "SpchRejected"
-        startlistening()
+        If Me.SpeechRecoListening = True Then startlistening()
 
     End Sub
     ''' <summary>
@@ -538,7 +538,7 @@ Public Class frmExerciseST
         Catch ex As Exception
         End Try
         speechstartingpoint = "SpchEnded"
-        startlistening()
+        If Me.SpeechRecoListening = True Then startlistening()
 
     End Sub
     Private Sub txbAnswer_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txbAnswer.KeyDown

@@ -7,6 +7,7 @@ Imports System.Threading
 Namespace Recognition
 
     Public Class SpeechRecognitionEngine
+        Implements IDisposable
         Public Event SpeechRecognized As EventHandler(Of SpeechRecognizedEventArgs)
         Public Event SpeechRecognitionRejected As EventHandler(Of SpeechRecognitionRejectedEventArgs)
         Public Event RecognizeCompleted As EventHandler(Of RecognizeCompletedEventArgs)
@@ -66,6 +67,15 @@ Namespace Recognition
                 Monitor.PulseAll(Gate)
             End SyncLock
             RaiseEvent RecognizeCompleted(Me, New RecognizeCompletedEventArgs())
+        End Sub
+
+        ' Stops a recognition still waiting for its line, raising no event, so that line is left
+        ' for the next engine.
+        Public Sub Dispose() Implements IDisposable.Dispose
+            SyncLock Gate
+                If Not Delivering Then Current = Nothing
+                Monitor.PulseAll(Gate)
+            End SyncLock
         End Sub
 
         Private Shared Sub ReadInput()

@@ -39,4 +39,24 @@ Public Class CommunityTests
         Assert.Equal(downloaded, Forms.frmMain.fileName)
         Assert.Equal("abcde", Forms.frmMain.DataGridView1.Rows(0).Cells(1).Value)
     End Sub
+
+    <Fact>
+    Sub UnreachableServerIsReportedWhenUploadingAndDownloading()
+        Settings("serverAddress") = "127.0.0.1:1"
+        Dim mine As String = StudyFile(TempFolder(), "mine.txt", 6, {"x", "y"})
+        Forms.frmMain.fileName = mine
+        Dim com = Forms.frmCom
+        com.Show()
+        Dim shown As Integer = Messages.Count
+        com.btnUploadCurrentFile.PerformClick()
+        Assert.Equal(shown + 1, Messages.Count)
+        com.listFTPFiles.Items.Add("     words.txt")
+        com.listFTPFiles.SelectedItem = "     words.txt"
+        For Each download In {com.btnDownLoad, com.btnDownAndOpen}
+            FileAnswers.Enqueue(Path.Combine(TempFolder(), "words.txt"))
+            download.PerformClick()
+        Next
+        Assert.Equal(shown + 5, Messages.Count) ' each download is confirmed, then its failure shown
+        Assert.Equal(mine, Forms.frmMain.fileName)
+    End Sub
 End Class

@@ -34,7 +34,7 @@ Public Class DictionaryTests
     End Sub
 
     <Fact>
-    Sub PicturesAreInsertedAndDeletedPerRow()
+    Sub PicturesAndLinesAreInsertedAndDeletedPerRow()
         Dim folder As String = TempFolder()
         Dim dictionary = OpenDictionary(StudyFile(folder, "dict.txt", 3, {"house", "maison", "home", ""}))
         Dim png As String = Path.Combine(folder, "house.png")
@@ -47,6 +47,13 @@ Public Class DictionaryTests
         dictionary.btnDeletePicture.PerformClick()
         Assert.Null(dictionary.DataGridView1.Rows(0).Cells(4).Value)
         Assert.Equal("", CType(dictionary.myDictItems(0), Global.PStudy.formDict.dictItem).picture)
+
+        dictionary.DataGridView1.CurrentCell = dictionary.DataGridView1.Rows(1).Cells(1) ' the new-row line
+        dictionary.btnDeleteLine.PerformClick()
+        Assert.Equal(1, dictionary.myDictItems.Count)
+        dictionary.DataGridView1.CurrentCell = dictionary.DataGridView1.Rows(0).Cells(1)
+        dictionary.btnDeleteLine.PerformClick()
+        Assert.Equal(0, dictionary.myDictItems.Count)
     End Sub
 
     <Fact>

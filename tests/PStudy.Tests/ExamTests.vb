@@ -66,6 +66,33 @@ Public Class ExamTests
     End Sub
 
     <Fact>
+    Sub TypedExamTakenAgainInTheSameWindowCountsOnlyTheNewFileAndAnswers()
+        Dim folder As String = TempFolder()
+        Dim exam = Forms.frmExamST
+        exam.Show()
+        FileAnswers.Enqueue(StudyFile(folder, "first.txt", 6, {"one", "un"}, {"two", "deux"}, {"three", "trois"}))
+        exam.btnLoadExamFile.PerformClick()
+        SignInAndStart(exam, "60")
+        For Each answer As String In {"one", "two", "three"}
+            exam.txbAnswer.Text = answer
+            PressEnter(exam.txbAnswer)
+        Next
+        FileAnswers.Enqueue(StudyFile(folder, "second.txt", 6, {"cat", "chat"}, {"dog", "chien"}))
+        exam.btnLoadExamFile.PerformClick()
+        Assert.Equal(2, exam.myItems.Count)
+        SignInAndStart(exam, "")
+        Assert.False(exam.exRunning) ' no countdown without a number of seconds
+        SignInAndStart(exam, "60")
+        exam.txbAnswer.Text = "cat"
+        PressEnter(exam.txbAnswer)
+        exam.txbAnswer.Text = "cow"
+        PressEnter(exam.txbAnswer)
+        exam.btnShowResults.PerformClick()
+        Assert.Equal("50 %", exam.lblScoreText.Text)
+        Assert.Equal({"cat", "dog"}, exam.myAnswers.Cast(Of Global.PStudy.frmExamST.Answer).Select(Function(answer) answer.expectedAnswer))
+    End Sub
+
+    <Fact>
     Sub MultipleChoiceTakesOneTickAndSavesItsReportInTheExamFolder()
         Dim folder As String = TempFolder()
         Settings.examSaveFilePath = TempFolder()
@@ -94,6 +121,47 @@ Public Class ExamTests
         exam.btnShowResults.PerformClick()
         Assert.Equal("50 %", exam.lblScoreText.Text)
         Settings.examSaveFilePath = ""
+    End Sub
+
+    <Fact>
+    Sub MultipleChoiceTakenAgainCountsOnlyTheNewExamAndFallsBackWhenItsFolderIsGone()
+        Dim folder As String = TempFolder()
+        Dim started As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = TempFolder()
+        Directory.CreateDirectory("C:") ' Mono takes the fallback folder C:\ as the folder C: in the current one
+        Try
+            Settings.examSaveFilePath = TempFolder()
+            Dim exam = Forms.frmExamMC
+            exam.Show()
+            Dim pick = Sub(answer As String)
+                           Dim choices = {exam.txbMC1, exam.txbMC2, exam.txbMC3, exam.txbMC4, exam.txbMC5}
+                           Dim boxes = {exam.ckbDescr1, exam.ckbDescr2, exam.ckbDescr3, exam.ckbDescr4, exam.ckbDescr5}
+                           boxes(Array.FindIndex(choices, Function(choice) choice.Text = answer)).Checked = True
+                           exam.btnConfrimSelection.PerformClick()
+                       End Sub
+            FileAnswers.Enqueue(StudyFile(folder, "mc.txt", 6, {"one", "un", "uno"}, {"two", "deux", "dos"}))
+            exam.btnLoadExamFile.PerformClick()
+            SignInAndStart(exam, "60")
+            pick("one")
+            pick("two")
+            FileAnswers.Enqueue(StudyFile(folder, "mc2.txt", 6, {"three", "trois", "tres"}, {"four", "quatre", "cuatro"}, {"five", "cinq", "cinco"}))
+            exam.btnLoadExamFile.PerformClick()
+            Assert.Equal(3, exam.myItems.Count)
+            SignInAndStart(exam, "soon")
+            Assert.False(exam.exRunning)
+            Settings.examSaveFilePath = Path.Combine(folder, "gone")
+            SignInAndStart(exam, "60")
+            pick("three")
+            pick("cuatro")
+            pick("five")
+            Assert.Contains("Unable to save results in the destination folder - your results will be saved on you local C: disc", Messages)
+            Dim fallback As String() = File.ReadAllLines("C:\mc2_J_Peeters.txt")
+            Assert.Equal({"three" & vbTab & "three" & vbTab & "correct" & vbTab & "1", "four" & vbTab & "cuatro" & vbTab & "not correct" & vbTab & "0", "five" & vbTab & "five" & vbTab & "correct" & vbTab & "1"}, fallback.Skip(8))
+            Assert.EndsWith(" 67 %", fallback(6))
+        Finally
+            Environment.CurrentDirectory = started
+            Settings.examSaveFilePath = ""
+        End Try
     End Sub
 
     <Fact>

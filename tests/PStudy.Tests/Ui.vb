@@ -101,6 +101,7 @@ Public Module Ui
             Catch ex As InvalidOperationException
                 Continue Do
             End Try
+            handled.RemoveWhere(Function(shown) Not shown.Visible) ' a dialog object may be shown again
             For Each form As Form In open
                 If handled.Contains(form) OrElse Not form.Visible Then Continue For
                 Dim type As Type = form.GetType()
