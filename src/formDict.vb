@@ -30,7 +30,7 @@ Public Class formDict
     Public exItem As formDict.dictItem
 
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub formDict_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         setImagesAndTexts()
         ' Mono's grid starts without a current cell, and renewGrid needs one.
         DataGridView1.CurrentCell = DataGridView1(0, 0)
