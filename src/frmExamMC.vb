@@ -266,7 +266,7 @@ Public Class frmExamMC
     ''' <summary>
     ''' Each line holds up to eight tab-separated fields: description, explanation, four choices,
     ''' picture and instruction. Missing trailing fields become "", and more than eight overflow
-    ''' newItem and throw. Every field except the picture goes through sObs before it is stored.
+    ''' lineWords and throw. Every field except the picture goes through sObs before it is stored.
     ''' </summary>
     Sub readFile(ByVal filename As String)
         ' The file is only read, so a read-only file loads too. A failure throws to
@@ -274,53 +274,53 @@ Public Class frmExamMC
         fileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
         objReader = New StreamReader(fileStream)
 
-        Dim newItem(7) As String
-        Dim tempstringheader() As String
-        Dim tempstring() As String
-        Dim tempstringexam() As String
+        Dim lineWords(7) As String
+        Dim firstLineArray() As String
+        Dim lineArray() As String
+        Dim examLineArray() As String
 
         If objReader.Peek() <> -1 Then
-            tempstringheader = Split(objReader.ReadLine, vbTab)
+            firstLineArray = Split(objReader.ReadLine, vbTab)
             ' A first field of "PSTUDYEXAMFILE" marks a header line, which is skipped. Any other
             ' first line is read as an item, and later lines are parsed the same way in both
             ' cases.
-            If tempstringheader(0) = "PSTUDYEXAMFILE" Then
+            If firstLineArray(0) = "PSTUDYEXAMFILE" Then
                 examfile = True
             Else
-                For index As Integer = 0 To tempstringheader.Count - 1
-                    newItem(index) = tempstringheader(index)
+                For index As Integer = 0 To firstLineArray.Count - 1
+                    lineWords(index) = firstLineArray(index)
                 Next
 
-                For index As Integer = tempstringheader.Count To 7
-                    newItem(index) = ""
+                For index As Integer = firstLineArray.Count To 7
+                    lineWords(index) = ""
                 Next
-                addItemMyList(sObs.UnObfuscateString(newItem(0)), sObs.UnObfuscateString(newItem(1)), sObs.UnObfuscateString(newItem(2)), sObs.UnObfuscateString(newItem(3)), sObs.UnObfuscateString(newItem(4)), sObs.UnObfuscateString(newItem(5)), newItem(6), sObs.UnObfuscateString(newItem(7)))
+                addItemMyList(sObs.UnObfuscateString(lineWords(0)), sObs.UnObfuscateString(lineWords(1)), sObs.UnObfuscateString(lineWords(2)), sObs.UnObfuscateString(lineWords(3)), sObs.UnObfuscateString(lineWords(4)), sObs.UnObfuscateString(lineWords(5)), lineWords(6), sObs.UnObfuscateString(lineWords(7)))
             End If
         End If
 
         Do While objReader.Peek <> -1
 
             If Not examfile Then
-                tempstring = Split(objReader.ReadLine, vbTab)
-                For index As Integer = 0 To tempstring.Count - 1
-                    newItem(index) = tempstring(index)
+                lineArray = Split(objReader.ReadLine, vbTab)
+                For index As Integer = 0 To lineArray.Count - 1
+                    lineWords(index) = lineArray(index)
                 Next
 
-                For index As Integer = tempstring.Count To 7
-                    newItem(index) = ""
+                For index As Integer = lineArray.Count To 7
+                    lineWords(index) = ""
                 Next
-                addItemMyList(sObs.UnObfuscateString(newItem(0)), sObs.UnObfuscateString(newItem(1)), sObs.UnObfuscateString(newItem(2)), sObs.UnObfuscateString(newItem(3)), sObs.UnObfuscateString(newItem(4)), sObs.UnObfuscateString(newItem(5)), newItem(6), sObs.UnObfuscateString(newItem(7)))
+                addItemMyList(sObs.UnObfuscateString(lineWords(0)), sObs.UnObfuscateString(lineWords(1)), sObs.UnObfuscateString(lineWords(2)), sObs.UnObfuscateString(lineWords(3)), sObs.UnObfuscateString(lineWords(4)), sObs.UnObfuscateString(lineWords(5)), lineWords(6), sObs.UnObfuscateString(lineWords(7)))
             Else
                 If examfile Then
-                    tempstringexam = Split(objReader.ReadLine, vbTab)
-                    For index As Integer = 0 To tempstringexam.Count - 1
-                        newItem(index) = tempstringexam(index)
+                    examLineArray = Split(objReader.ReadLine, vbTab)
+                    For index As Integer = 0 To examLineArray.Count - 1
+                        lineWords(index) = examLineArray(index)
                     Next
 
-                    For index As Integer = tempstringexam.Count To 7
-                        newItem(index) = ""
+                    For index As Integer = examLineArray.Count To 7
+                        lineWords(index) = ""
                     Next
-                    addItemMyList(sObs.UnObfuscateString(newItem(0)), sObs.UnObfuscateString(newItem(1)), sObs.UnObfuscateString(newItem(2)), sObs.UnObfuscateString(newItem(3)), sObs.UnObfuscateString(newItem(4)), sObs.UnObfuscateString(newItem(5)), newItem(6), sObs.UnObfuscateString(newItem(7)))
+                    addItemMyList(sObs.UnObfuscateString(lineWords(0)), sObs.UnObfuscateString(lineWords(1)), sObs.UnObfuscateString(lineWords(2)), sObs.UnObfuscateString(lineWords(3)), sObs.UnObfuscateString(lineWords(4)), sObs.UnObfuscateString(lineWords(5)), lineWords(6), sObs.UnObfuscateString(lineWords(7)))
 
                 End If
             End If
@@ -499,37 +499,37 @@ Public Class frmExamMC
         txbGiveWordValue.Visible = True
 
         'Put all the descriptions one after another in the array but do not include the empty values
-        Dim temp(4) As String
+        Dim choices(4) As String
         Dim count As Integer = 0
-        temp(count) = exItem.description
+        choices(count) = exItem.description
         count = count + 1
 
 
         ' A choice equal to "" or a single space is left out, so an item may offer fewer than five
-        ' options. count ends between 1 and 5, and temp(0) is always the correct description.
+        ' options. count ends between 1 and 5, and choices(0) is always the correct description.
         If exItem.multiplechoice1 <> " " And exItem.multiplechoice1 <> "" Then
-            temp(count) = exItem.multiplechoice1
+            choices(count) = exItem.multiplechoice1
             count = count + 1
         End If
 
         If exItem.multiplechoice2 <> " " And exItem.multiplechoice2 <> "" Then
-            temp(count) = exItem.multiplechoice2
+            choices(count) = exItem.multiplechoice2
             count = count + 1
         End If
 
         If exItem.multiplechoice3 <> " " And exItem.multiplechoice3 <> "" Then
-            temp(count) = exItem.multiplechoice3
+            choices(count) = exItem.multiplechoice3
             count = count + 1
         End If
 
         If exItem.multiplechoice4 <> " " And exItem.multiplechoice4 <> "" Then
-            temp(count) = exItem.multiplechoice4
+            choices(count) = exItem.multiplechoice4
             count = count + 1
         End If
 
 
-        Dim tempArray(4) As String 'This array will be shuffled descriptions
-        Dim randomDescription As Integer
+        Dim shuffledChoices(4) As String 'This array will be shuffled descriptions
+        Dim randomPosition As Integer
         Dim newPosFound As Boolean
 
         ' Each value goes into a random free slot among 0..count-1. Next's upper bound is
@@ -539,9 +539,9 @@ Public Class frmExamMC
         For i As Integer = 0 To count - 1
             newPosFound = False
             Do While newPosFound = False
-                randomDescription = randomGen.Next(0, count)
-                If tempArray(randomDescription) = "" Then
-                    tempArray(randomDescription) = temp(i)
+                randomPosition = randomGen.Next(0, count)
+                If shuffledChoices(randomPosition) = "" Then
+                    shuffledChoices(randomPosition) = choices(i)
                     newPosFound = True
                 End If
             Loop
@@ -563,29 +563,29 @@ Public Class frmExamMC
             exPicture.startDisplay()
         End If
 
-        txbMC1.Text = tempArray(0)
+        txbMC1.Text = shuffledChoices(0)
         txbMC1.Visible = True
         ckbDescr1.Visible = True
 
         ' The shuffle fills slots 0..count-1 without gaps, so the nested checks show exactly count
         ' option boxes and stop at the first empty slot.
-        If tempArray(1) <> "" Then
-            txbMC2.Text = tempArray(1)
+        If shuffledChoices(1) <> "" Then
+            txbMC2.Text = shuffledChoices(1)
             txbMC2.Visible = True
             ckbDescr2.Visible = True
 
-            If tempArray(2) <> "" Then
-                txbMC3.Text = tempArray(2)
+            If shuffledChoices(2) <> "" Then
+                txbMC3.Text = shuffledChoices(2)
                 txbMC3.Visible = True
                 ckbDescr3.Visible = True
 
-                If tempArray(3) <> "" Then
-                    txbMC4.Text = tempArray(3)
+                If shuffledChoices(3) <> "" Then
+                    txbMC4.Text = shuffledChoices(3)
                     txbMC4.Visible = True
                     ckbDescr4.Visible = True
 
-                    If tempArray(4) <> "" Then
-                        txbMC5.Text = tempArray(4)
+                    If shuffledChoices(4) <> "" Then
+                        txbMC5.Text = shuffledChoices(4)
                         txbMC5.Visible = True
                         ckbDescr5.Visible = True
 

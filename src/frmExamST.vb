@@ -266,49 +266,49 @@ Public Class frmExamST
         ' Eight slots are shared by every line read; each line's fields are copied in and the
         ' unused slots up to index 6 are reset to "", so a short line never keeps the fields of
         ' the line before it.
-        Dim strArr(7) As String
-        Dim strArr1() As String
+        Dim lineWords(7) As String
+        Dim firstLineArray() As String
         Dim k As Integer
-        Dim strArr2() As String
+        Dim lineArray() As String
         Dim m As Integer
-        Dim strArr4() As String
+        Dim examLineArray() As String
 
         If objReader.Peek() <> -1 Then
-            strArr1 = Split(objReader.ReadLine(), vbTab)
+            firstLineArray = Split(objReader.ReadLine(), vbTab)
             ' A first line starting with the PSTUDYEXAMFILE marker is only a header and is
             ' consumed without adding an item; any other first line is read as the first item.
-            If strArr1(0) = "PSTUDYEXAMFILE" Then
+            If firstLineArray(0) = "PSTUDYEXAMFILE" Then
                 examfile = True
             Else
-                For k = 0 To strArr1.Count - 1
-                    strArr(k) = strArr1(k)
+                For k = 0 To firstLineArray.Count - 1
+                    lineWords(k) = firstLineArray(k)
                 Next
-                For m = strArr1.Count To 6
-                    strArr(m) = ""
+                For m = firstLineArray.Count To 6
+                    lineWords(m) = ""
                 Next
-                addItemMyList(sObs.UnObfuscateString(strArr(0)), sObs.UnObfuscateString(strArr(1)), sObs.UnObfuscateString(strArr(2)), sObs.UnObfuscateString(strArr(3)), sObs.UnObfuscateString(strArr(4)), sObs.UnObfuscateString(strArr(5)), strArr(6))
+                addItemMyList(sObs.UnObfuscateString(lineWords(0)), sObs.UnObfuscateString(lineWords(1)), sObs.UnObfuscateString(lineWords(2)), sObs.UnObfuscateString(lineWords(3)), sObs.UnObfuscateString(lineWords(4)), sObs.UnObfuscateString(lineWords(5)), lineWords(6))
             End If
         End If
 
         Do While (objReader.Peek() <> -1)
             If examfile = False Then
-                strArr2 = Split(objReader.ReadLine(), vbTab)
-                For k = 0 To strArr2.Count - 1
-                    strArr(k) = strArr2(k)
+                lineArray = Split(objReader.ReadLine(), vbTab)
+                For k = 0 To lineArray.Count - 1
+                    lineWords(k) = lineArray(k)
                 Next
-                For m = strArr2.Count To 6
-                    strArr(m) = ""
+                For m = lineArray.Count To 6
+                    lineWords(m) = ""
                 Next
-                addItemMyList(sObs.UnObfuscateString(strArr(0)), sObs.UnObfuscateString(strArr(1)), sObs.UnObfuscateString(strArr(2)), sObs.UnObfuscateString(strArr(3)), sObs.UnObfuscateString(strArr(4)), sObs.UnObfuscateString(strArr(5)), strArr(6))
+                addItemMyList(sObs.UnObfuscateString(lineWords(0)), sObs.UnObfuscateString(lineWords(1)), sObs.UnObfuscateString(lineWords(2)), sObs.UnObfuscateString(lineWords(3)), sObs.UnObfuscateString(lineWords(4)), sObs.UnObfuscateString(lineWords(5)), lineWords(6))
             ElseIf examfile = True Then
-                strArr4 = Split(objReader.ReadLine(), vbTab)
-                For k = 0 To strArr4.Count - 1
-                    strArr(k) = strArr4(k)
+                examLineArray = Split(objReader.ReadLine(), vbTab)
+                For k = 0 To examLineArray.Count - 1
+                    lineWords(k) = examLineArray(k)
                 Next
-                For m = strArr4.Count To 6
-                    strArr(m) = ""
+                For m = examLineArray.Count To 6
+                    lineWords(m) = ""
                 Next
-                addItemMyList(sObs.UnObfuscateString(strArr(0)), sObs.UnObfuscateString(strArr(1)), sObs.UnObfuscateString(strArr(2)), sObs.UnObfuscateString(strArr(3)), sObs.UnObfuscateString(strArr(4)), sObs.UnObfuscateString(strArr(5)), strArr(6))
+                addItemMyList(sObs.UnObfuscateString(lineWords(0)), sObs.UnObfuscateString(lineWords(1)), sObs.UnObfuscateString(lineWords(2)), sObs.UnObfuscateString(lineWords(3)), sObs.UnObfuscateString(lineWords(4)), sObs.UnObfuscateString(lineWords(5)), lineWords(6))
             End If
         Loop
         objReader.Close()
