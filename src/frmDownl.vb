@@ -40,7 +40,7 @@ Public Class frmDownl
         myTimer.Start()
 
         ' Spins until the caller sets connected to True.
-        While (Volatile.Read(isconnected) = 0)
+        While (Volatile.Read(isconnected) = False)
         End While
         myTimer.Stop()
         myTimer.Dispose()
@@ -49,7 +49,7 @@ Public Class frmDownl
     End Sub
 
     Private Sub ontimeEvent()
-        If isconnected = 0 Then
+        If isconnected = False Then
 
 
             ' Counter runs 0 to 29, so each tick draws an 8-pixel segment 10 pixels further right;

@@ -353,7 +353,7 @@ Public Class frmExerciseST
         Me.trainingList.Clear()
         If Me.normalSelection = True Then
             For i As Integer = 0 To (Me.upperRange - Me.lowerRange)
-                Me.trainingList.Add(CInt(Me.lowerRange + i))
+                Me.trainingList.Add(Me.lowerRange + i)
             Next
         Else
             Dim done As Boolean
@@ -367,7 +367,7 @@ Public Class frmExerciseST
                 Do While done = False
                     randomItem = Me.randomGen.Next(Me.lowerRange, Me.upperRange + 1)
                     If Me.trainingList.Contains(randomItem) = False Then
-                        Me.trainingList.Add(CInt(randomItem))
+                        Me.trainingList.Add(randomItem)
                         done = True
                     End If
                 Loop
@@ -480,7 +480,7 @@ Public Class frmExerciseST
             If CDbl(Me.lblTimeRemainText.Text) > 1 Then
                 Me.lblTimeRemainText.Text = CStr(CDbl(Me.lblTimeRemainText.Text) - 1)
             Else
-                Me.lblTimeRemainText.Text = CStr(0)
+                Me.lblTimeRemainText.Text = "0"
                 ' Clearing timerperitemrunning stops later Enter presses and stops from touching
                 ' this timer again.
                 Me.exTimer.timerCountActive = False
@@ -553,7 +553,7 @@ Public Class frmExerciseST
                 ' same item.
                 If Me.timerperitemrunning = True Then
                     Me.timerperitemrunning = False
-                    Me.lblTimeRemainText.Text = CStr(0)
+                    Me.lblTimeRemainText.Text = "0"
                     Me.exTimer.timerCountActive = False
                 End If
                 Try
